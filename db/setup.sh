@@ -2,7 +2,7 @@
 # Starts MariaDB on this machine (when it is not running) and loads the sample company.
 set -e
 cd "$(dirname "$0")"
-if ! mysqladmin ping --silent 2>/dev/null; then
+if ! mysqladmin ping --silent &>/dev/null; then
   mkdir -p /run/mysqld && chown mysql:mysql /run/mysqld
   [ -d /var/lib/mysql/mysql ] || mysql_install_db --user=mysql >/dev/null
   (mysqld_safe --bind-address=127.0.0.1 >/dev/null 2>&1 &)

@@ -11,7 +11,7 @@ Public Module StartMain
         sBranCode = cfg("sBranCode")
         sYearTag = cfg("sYearTag")
         sReportLimitDays = Val(cfg("sReportLimitDays"))
-        sStartupPath = System.IO.Path.GetDirectoryName(GetType(StartMain).Assembly.Location)
+        sStartupPath = AppDomain.CurrentDomain.BaseDirectory.TrimEnd("/"c, "\"c)
         sComponentPath = sStartupPath
         System.IO.Directory.CreateDirectory(System.IO.Path.Combine(sStartupPath, "parameters"))
         dtbranches = getdataseq(dsnCompType, dsnCompStr, "select brancode,brandesc from branches order by brancode")
