@@ -355,6 +355,10 @@ Public Class GLViewTb2c
             MsgBox("No Data Exist to Export!")
             Exit Sub
         End If
+        Dim sfd As New SaveFileDialog With {.Filter = "Excel files (*.xls)|*.xls"}
+        If sfd.ShowDialog() = DialogResult.OK Then
+            System.IO.File.WriteAllText(sfd.FileName, ConvertToHtmlFile())
+        End If
 
     End Sub
 
