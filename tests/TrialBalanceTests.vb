@@ -3,9 +3,7 @@ Public Class TrialBalanceTests
 
     <Fact>
     Public Sub Open_ShowsTheSessionAndReadsBackTheAsOnDate()
-        Start.LoadSession()
-        System.IO.File.WriteAllText(sStartupPath & "\parameters\calcdate.txt", "2026-09-30")
-        Dim frm = OpenTb()
+        Dim frm = OpenTb(Sub() System.IO.File.WriteAllText(sStartupPath & "\parameters\calcdate.txt", "2026-09-30"))
         Assert.Equal("Trial Balance @ Sample Traders (ADMIN) Ver. 1.0.0.0", frm.Text)
         Assert.Equal(New Date(2026, 9, 30), frm.calcdate.Value.Date)
         Assert.Equal({"1 - Head Office", "2 - City Branch", "3 - Depot"}, frm.BranchList.Items.Cast(Of String))
