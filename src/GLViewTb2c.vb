@@ -237,8 +237,8 @@ Public Class GLViewTb2c
             End If
         Next
         On Error Resume Next
-        tdebit.Text = dtTable.Compute("sum(debit)", "")
-        tcredit.Text = dtTable.Compute("sum(credit)", "")
+        tdebit.Text = dtTable.Compute("sum(debit)", "").ToString
+        tcredit.Text = dtTable.Compute("sum(credit)", "").ToString
         On Error GoTo 0
         diff.Text = Val(tdebit.Text) - Val(tcredit.Text)
         tdebit.Text = Format(Val(tdebit.Text), "#,#00.00")

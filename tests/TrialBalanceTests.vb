@@ -56,6 +56,10 @@ Public Class TrialBalanceTests
         frm.cmdShow.PerformClick()
         Assert.Equal("2001", frm.acctcdfm.Text)
         Assert.Equal("2001:0:70000", Rows(frm))
+        frm.acctcdfm.Text = "5001"
+        frm.acctcdto.Text = "5999"
+        frm.cmdShow.PerformClick()
+        Assert.Equal({"", "00.00", "00.00", "00.00"}, {Rows(frm), frm.tdebit.Text, frm.tcredit.Text, frm.diff.Text})
         frm.Close()
     End Sub
 
