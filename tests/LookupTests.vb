@@ -2,7 +2,7 @@ Public Class LookupTests
     Private listed As List(Of String)
     Private current As String
 
-    ' Answers the lookup: notes its accounts and current row, then picks sCode with Enter, or closes it.
+    ' Answers the lookup: notes its accounts and current row, then picks sCode with its Enter key, or closes it.
     Private Function Answer(Optional ByVal sCode As String = Nothing) As Action(Of Form)
         Return Sub(f)
                    Dim g As DataGridView = f.Controls("dgvHelp")
@@ -12,7 +12,7 @@ Public Class LookupTests
                        f.Close()
                    Else
                        g.CurrentCell = g.Rows(listed.IndexOf(sCode)).Cells(0)
-                       SendKeys.Send("{ENTER}")
+                       f.GetType().GetMethod("ProcessCmdKey", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, {New Message, Keys.Enter})
                    End If
                End Sub
     End Function

@@ -116,6 +116,7 @@ Public Class TrialBalanceTests
         Dim visited As New List(Of String)
         Dim tmr As New Timer With {.Interval = 300}
         AddHandler tmr.Tick, Sub()
+                                 If Form.ActiveForm IsNot frm Then frm.Activate() : Return
                                  If visited.Count = 0 Then frm.calcdate.Focus()
                                  visited.Add(frm.ActiveControl.Name)
                                  If visited.Count < 4 Then SendKeys.Send("{ENTER}") Else tmr.Stop() : frm.Close()
