@@ -12,7 +12,7 @@ Public Class LookupTests
                        f.Close()
                    Else
                        g.CurrentCell = g.Rows(listed.IndexOf(sCode)).Cells(0)
-                       f.GetType().GetMethod("ProcessCmdKey", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, {New Message, Keys.Enter})
+                       Raise(f, "ProcessCmdKey", New Message, Keys.Enter)
                    End If
                End Sub
     End Function

@@ -26,8 +26,8 @@ Public Module Session
                                 Select r.Cells("AcctCode").Value & ":" & Val(r.Cells("Debit").Value.ToString) & ":" & Val(r.Cells("Credit").Value.ToString))
     End Function
 
-    Public Sub Raise(ByVal frm As Form, ByVal sHandler As String, ByVal sender As Object, ByVal e As EventArgs)
-        frm.GetType().GetMethod(sHandler, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(frm, {sender, e})
+    Public Sub Raise(ByVal frm As Form, ByVal sHandler As String, ByVal ParamArray args() As Object)
+        frm.GetType().GetMethod(sHandler, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(frm, args)
     End Sub
 
     ' Runs act; each modal window it opens is named in the list (a message box by its text) and
