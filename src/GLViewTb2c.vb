@@ -41,7 +41,7 @@ Public Class GLViewTb2c
 
     End Function
 
-    Private Sub NActiveList_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub GLViewTb2c_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim dtX As DataTable
 
         Dim sVersion As String = ""
@@ -316,7 +316,7 @@ Public Class GLViewTb2c
         End If
     End Sub
 
-    Private Sub NActiveList_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
+    Private Sub GLViewTb2c_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
         Me.Cursor = System.Windows.Forms.Cursors.Default
     End Sub
 
