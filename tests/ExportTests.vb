@@ -3,11 +3,11 @@ Public Class ExportTests
     Public Sub Export_SavesTheReportOrSaysThereIsNoData()
         Dim sFile = System.IO.Path.Combine(System.IO.Path.GetTempPath(), Guid.NewGuid().ToString & ".xls")
         Dim frm = OpenTb()
-        Assert.Equal({"No Data Exist to Export!"}, Dialogs(Sub() frm.CompanyProfileToolStripMenuItem.PerformClick()))
+        Assert.Equal({"No Data Exist to Export!"}, Dialogs(Sub() frm.ExportToExcelToolStripMenuItem.PerformClick()))
         frm.calcdate.Value = New Date(2026, 10, 31)
         frm.BranAll.PerformClick()
         frm.cmdShow.PerformClick()
-        Dialogs(Sub() frm.CompanyProfileToolStripMenuItem.PerformClick(),
+        Dialogs(Sub() frm.ExportToExcelToolStripMenuItem.PerformClick(),
                 Sub(f)
                     f.Controls.OfType(Of ComboBox).Single(Function(c) c.Focused).Text = sFile
                     f.Controls.OfType(Of Button).Single(Function(b) b.Text = "Save").PerformClick()
