@@ -118,11 +118,11 @@ Public Class GLViewTb2c
         Dim qur As String
         Dim tscl As Double = 0
         sbranlist = ""
-        For Each number As Object In BranchList.CheckedItems
+        For Each branch As Object In BranchList.CheckedItems
             If Len(Trim(sbranlist)) <> 0 Then
                 sbranlist &= ","
             End If
-            sbranlist &= Strings.Left(UCase(number.ToString()), 1)
+            sbranlist &= Strings.Left(UCase(branch.ToString()), 1)
         Next
         If Not (Len(Trim(sbranlist)) > 0) Then
             MsgBox("Invalid Branch Selection!")
