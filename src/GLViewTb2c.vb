@@ -18,18 +18,18 @@ Public Class GLViewTb2c
         Select Case keyPressed
             Case Keys.Enter
                 Dim sActiveControl As String
-                sActiveControl = Me.ActiveControl.[GetType]().Name.Trim().ToString().ToUpper()
+                sActiveControl = Me.ActiveControl.GetType().Name.Trim().ToUpper()
                 If sActiveControl = "TextBox".ToUpper() Then
                     ' send TAB.
-                    SendKeys.[Send]("{tab}")
+                    SendKeys.Send("{tab}")
                     Return True
                 ElseIf sActiveControl = "ComboBox".ToUpper() Then
                     ' send TAB.
-                    SendKeys.[Send]("{tab}")
+                    SendKeys.Send("{tab}")
                     Return True
                 ElseIf sActiveControl = "DateTimePicker".ToUpper() Then
                     ' send TAB.
-                    SendKeys.[Send]("{tab}")
+                    SendKeys.Send("{tab}")
                     Return True
                 Else
                     Return MyBase.ProcessCmdKey(msg, keyData)
@@ -45,12 +45,12 @@ Public Class GLViewTb2c
         Dim dtX As DataTable
 
         Dim sVersion As String = ""
-        Dim sSourceFile As String = Me.[GetType]().Assembly.GetName().Name
+        Dim sSourceFile As String = Me.GetType().Assembly.GetName().Name
         sSourceFile = sSourceFile & ".dll"
 
         If System.IO.File.Exists(sComponentPath & "\" & sSourceFile) Then
             Dim finfo = FileVersionInfo.GetVersionInfo(sComponentPath & "\" & sSourceFile)
-            sVersion = finfo.FileVersion.ToString
+            sVersion = finfo.FileVersion
         End If
 
         Me.Text = sMenudesc & " @ " & sCompName & " (" & sUserId & ") " & "Ver. " & sVersion
