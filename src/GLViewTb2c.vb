@@ -6,7 +6,7 @@ Imports System.Drawing.Printing
 Imports System.Windows.Forms
 
 Public Class GLViewTb2c
-    Dim misErrors As VariantType
+    Dim misErrors As Integer
     Dim mQuery As String
     Dim mErrMessage As String
     Dim AlowAdd, AlowEdt, AlowDel, AlowPrnt As Boolean
