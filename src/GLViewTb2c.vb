@@ -42,8 +42,6 @@ Public Class GLViewTb2c
     End Function
 
     Private Sub GLViewTb2c_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim dtX As DataTable
-
         Dim sVersion As String = ""
         Dim sSourceFile As String = Me.GetType().Assembly.GetName().Name
         sSourceFile = sSourceFile & ".dll"
@@ -76,10 +74,9 @@ Public Class GLViewTb2c
         Dim cnt As Integer
         BranchList.Items.Clear()
 
-        dtX = dtbranches
-        For cnt = 0 To dtX.Rows.Count - 1
-            BranchList.Items.Add(dtX.Rows(cnt).Item("brancode") & " - " & dtX.Rows(cnt).Item("brandesc"))
-            If dtX.Rows(cnt).Item("brancode") = sBranCode Then
+        For cnt = 0 To dtbranches.Rows.Count - 1
+            BranchList.Items.Add(dtbranches.Rows(cnt).Item("brancode") & " - " & dtbranches.Rows(cnt).Item("brandesc"))
+            If dtbranches.Rows(cnt).Item("brancode") = sBranCode Then
                 BranchList.SetItemCheckState(cnt, CheckState.Checked)
             End If
         Next
@@ -116,7 +113,6 @@ Public Class GLViewTb2c
 
     Private Sub cmdShowReport_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdShow.Click
         Dim qur As String
-        Dim tscl As Double = 0
         sbranlist = ""
         For Each branch As Object In BranchList.CheckedItems
             If Len(Trim(sbranlist)) <> 0 Then
@@ -135,8 +131,7 @@ Public Class GLViewTb2c
         On Error GoTo 0
 
         If sReportLimitDays <> 0 Then
-            Dim Days As Integer = 0
-            Days = DateDiff(DateInterval.Day, mcalcdate, Now())
+            Dim Days As Integer = DateDiff(DateInterval.Day, mcalcdate, Now())
             Days = Days + 1
             If Days > sReportLimitDays Then
                 mcalcdate = Now.AddDays(sReportLimitDays * -1)
@@ -159,8 +154,6 @@ Public Class GLViewTb2c
         If misErrors > 0 Then
             Exit Sub
         End If
-
-        qur = ""
 
         qur = "select dt.AcctCode,dt.AcctDesc," &
             "sum(isnull(dt.closamnt,0)) as ClosAmnt," &
@@ -224,7 +217,6 @@ Public Class GLViewTb2c
             "having sum(dt.closamnt)<>0 " &
             "order by 1 "
 
-        dtTable = New DataTable("RptTable")
         dtTable = getdataseq(dsnCompType, dsnCompStr, qur)
         Dim dRows As DataRow
         For Each dRows In dtTable.Rows
@@ -304,8 +296,7 @@ Public Class GLViewTb2c
 
         ElseIf destout = 1 Or destout = 2 Then
             Me.Cursor = System.Windows.Forms.Cursors.AppStarting
-            Dim tthtml As String = ""
-            tthtml = ConvertToHtmlFile()
+            Dim tthtml As String = ConvertToHtmlFile()
             Me.Cursor = System.Windows.Forms.Cursors.Default
             Dim ShowHTMLRpt As New ShowHTMLRpt
             With ShowHTMLRpt
@@ -399,9 +390,6 @@ Public Class GLViewTb2c
     End Sub
 
     Private Function ConvertToHtmlFile() As String
-        Dim html As String = ""
-        Dim columnheaderstr As String
-        Dim filedstr As String
         Dim stringBuilder As New StringBuilder
 
         stringBuilder.Append("<html xmlns='http://www.w3.org/1999/xhtml'>")
@@ -421,10 +409,6 @@ Public Class GLViewTb2c
         stringBuilder.Append("<center><h3>Trial Balance</center></h3>")
         stringBuilder.Append("<center><h3>As On dated : " & Format(calcdate.Value, sDTDefaultFMT) & "</center></h3>")
         stringBuilder.Append("<br />")
-        columnheaderstr = ""
-        columnheaderstr = "ROWID,ACCTCODE,ACCTDESC,DEBIT,CREDIT"
-        filedstr = ""
-        filedstr = "ROWID,DEBIT,CREDIT"
 
         stringBuilder.Append("<p class='ex1'>")
         stringBuilder.Append("<table width='100%' align='center' border='1px' cellpadding='5' cellspacing='0' ")
@@ -494,8 +478,7 @@ Public Class GLViewTb2c
         stringBuilder.Append("</p>")
         stringBuilder.Append("</body>")
         stringBuilder.Append("</html>")
-        html = stringBuilder.ToString
-        Return html
+        Return stringBuilder.ToString
     End Function
 
 End Class
